@@ -11,7 +11,7 @@ namespace dalnoVio
 		{
 			try
 			{
-			string password=@"myPassWord";
+			string password=@"myPassWd";
 			UnicodeEncoding UE = new UnicodeEncoding();
 			byte[] key=  UE.GetBytes(password);
 			string cryptFile = outFile;
@@ -43,7 +43,7 @@ namespace dalnoVio
 		{
 
 
-			string password = @"myPassWord"; 
+			string password = @"myPassWd"; 
 			UnicodeEncoding UE = new UnicodeEncoding();
 			byte[] key =  UE.GetBytes(password);
 			FileStream fsCrypt = new FileStream(inFile,FileMode.Open);

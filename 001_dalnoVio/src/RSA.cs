@@ -341,6 +341,8 @@ namespace dalnoVio
 				sw	= new StreamWriter(writePath);
 				sw.Write(pubKey + "\n" + privKey);
 				sw.Close();
+				m_pubKey	= pubKey;
+				m_privKey	= privKey;
 
 			}
 		}
