@@ -84,6 +84,23 @@ Module functions
     As String, ByVal lpFileName As String) As Int32
 
     ''' <summary>
+    ''' Reads a value from the INI file. The buffer holds 1024 characters, and the length the API
+    ''' returns cuts it to the value. An absent key gives "".
+    ''' </summary>
+    Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String) As String
+        Dim sBuffer As String = Space(1024)
+        Dim nLength As Int32 = GetPrivateProfileStringA(SectionName, KeyName, "", sBuffer, sBuffer.Length, INIPath)
+        INIRead = Left(sBuffer, nLength)
+    End Function
+
+    ''' <summary>
+    ''' Writes a value to the INI file, creating the file, the section or the key as needed.
+    ''' </summary>
+    Sub INIWrite(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal TheValue As String)
+        WritePrivateProfileStringA(SectionName, KeyName, TheValue, INIPath)
+    End Sub
+
+    ''' <summary>
     ''' Blocks the calling thread for the given number of milliseconds. On the UI thread, the form
     ''' does not repaint while it waits.
     ''' </summary>
