@@ -133,21 +133,14 @@ public class AeroWebTests : IClassFixture<ActivationServiceStandIn>
     }
 
     [Fact]
-    public void MessagesAreGermanUnderAGermanUICulture()
+    public void MessagesAreGermanUnderAGermanUICultureAndEnglishUnderAnyOther()
     {
         CultureInfo before = Thread.CurrentThread.CurrentUICulture;
-        Thread.CurrentThread.CurrentUICulture = new CultureInfo("de-DE");
         try
         {
+            Thread.CurrentThread.CurrentUICulture = new CultureInfo("de-DE");
             Assert.Equal("Die Faxnummer ist ungültig." + Environment.NewLine, Message("4"));
-        }
-        finally
-        {
-            Thread.CurrentThread.CurrentUICulture = before;
-        }
-        Thread.CurrentThread.CurrentUICulture = new CultureInfo("fr-FR");
-        try
-        {
+            Thread.CurrentThread.CurrentUICulture = new CultureInfo("fr-FR");
             Assert.Equal("The fax number is not valid." + Environment.NewLine, Message("4"));
         }
         finally
