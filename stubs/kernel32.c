@@ -131,13 +131,13 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
 		key_line = section_line < 0 ? count : last_in_section + 1;
 		if (key_line > 0 && !strchr(lines[key_line - 1], '\n'))
 			strcat(lines[key_line - 1], eol);
-		if (section_line < 0)
+		if (section_line < 0) {
 			snprintf(lines[key_line++], LINE_SIZE, "[%s]%s", section, eol);
-		else
+			count += 2;
+		} else {
 			memmove(lines[key_line + 1], lines[key_line], (size_t)(count - key_line) * LINE_SIZE);
-		count++;
-		if (section_line < 0)
 			count++;
+		}
 	}
 	snprintf(lines[key_line], LINE_SIZE, "%s=%s%s", key, value, eol);
 
