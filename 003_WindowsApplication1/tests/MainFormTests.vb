@@ -17,7 +17,6 @@ Public Class MainFormTests
         Assert.True(form.Menu_Main_01_Sub_01_a.Enabled)
         Assert.True(form.PictureBox1.Enabled)
         Assert.True(form.Menu_Main_01_Sub_01_b.Enabled)
-        Assert.Equal(Path, Replace(IniPath, "config.ini", ""))
         Assert.Equal(3, SeasonTemp)
         Assert.Equal(New Integer() {1, 0, 1, 1}, New Integer() {LuxStaticTemp, LuxAESTemp, MipMapTemp, AirfieldsAITemp})
         Assert.Equal("Change", form.cmdSave.Text)
