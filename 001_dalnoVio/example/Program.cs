@@ -15,7 +15,7 @@ class Program
 		bool same = File.ReadAllText(back) == File.ReadAllText(plain);
 		Console.WriteLine("decrypted " + crypt + " to " + back + ", equal to the original: " + same);
 
-		string text = args.Length > 1 ? args[1] : "A string for RSA, longer than one 53-byte block of a 512-bit key.";
+		string text = args.Length > 1 ? args[1] : "A string for RSA, longer than one 245-byte block of a 2048-bit key: in UTF-16 each of its characters takes two bytes of the block.";
 		MCryptRSA rsa = new MCryptRSA();
 		rsa.m_rsaKeys.CreateNewRSAKeyPaar();
 		rsa.StringToEncryptFile(text, plain + ".rsa");

@@ -9,13 +9,14 @@ namespace dalnoVio
 	{
 		public void EncryptFile(string inFile, string outFile)
 		{
+			FileStream fsCrypt = null;
 			try
 			{
 			string password=@"myPassWd";
 			UnicodeEncoding UE = new UnicodeEncoding();
 			byte[] key=  UE.GetBytes(password);
 			string cryptFile = outFile;
-			FileStream fsCrypt = new FileStream(cryptFile,FileMode.Create); 		
+			fsCrypt = new FileStream(cryptFile,FileMode.Create); 		
 
 			RijndaelManaged RMCrypto = new RijndaelManaged();
 
@@ -34,7 +35,8 @@ namespace dalnoVio
 			}
 			catch
 			{
-
+				if(fsCrypt != null)
+					fsCrypt.Close();
 				MessageBox.Show("An error occurred while encrypting!", "Fehler");
 			} 
 		}
@@ -51,11 +53,17 @@ namespace dalnoVio
 			CryptoStream cs = new CryptoStream(fsCrypt,RMCrypto.CreateDecryptor(key,key),CryptoStreamMode.Read); 
 			FileStream fsOut = new FileStream(outFile,FileMode.Create); 
 			int data;
-			while((data=cs.ReadByte())!=-1) 
-				fsOut.WriteByte((byte)data); 
-			fsOut.Close(); 
-			cs.Close(); 
-			fsCrypt.Close();
+			try
+			{
+				while((data=cs.ReadByte())!=-1) 
+					fsOut.WriteByte((byte)data); 
+				cs.Close(); 
+			}
+			finally
+			{
+				fsOut.Close(); 
+				fsCrypt.Close();
+			}
 		}
 	}
 }

@@ -174,8 +174,8 @@ namespace dalnoVio
 
 					int blockSize			= keyLenInBytes-11;
 					int srcLen				= rgb.Length;
-					Debug.Assert(srcLen >= 11);
-					if(srcLen < 11)
+					Debug.Assert(srcLen >= 1);
+					if(srcLen < 1)
 						return null;
 
 					byte[] subrgb;
@@ -245,7 +245,7 @@ namespace dalnoVio
 					int remainderLen		= srcLen % keyLenInBytes;
 					if(remainderLen > 0)
 					{
-						srcLen				+= keyLenInBytes;
+						outLen				+= keyLenInBytes;
 					}
 					output					= new byte[outLen];
 					int srcOffset			= 0;
@@ -318,7 +318,7 @@ namespace dalnoVio
 
 		private void Init()
 		{
-			m_keyLen	= 512;
+			m_keyLen	= 2048;
 			m_pubKey	= "";
 			m_privKey	= "";
 		}
@@ -328,7 +328,7 @@ namespace dalnoVio
 		/// </summary>
 		public void	CreateNewRSAKeyPaar()
 		{
-			using(RSACryptoServiceProvider rsa	= new RSACryptoServiceProvider(512))
+			using(RSACryptoServiceProvider rsa	= new RSACryptoServiceProvider(2048))
 			{
 				string pubKey, privKey;
 				pubKey	= rsa.ToXmlString(false);

@@ -68,17 +68,20 @@ public class DalnoVioTests : IDisposable
 	}
 
 	[Fact]
-	public void StringOfSeveralBlocksRoundTripsThroughAnRSAFile()
+	public void StringsOfOneAndSeveralBlocksRoundTripThroughAnRSAFile()
 	{
 		string file = Path.Combine(dir, "secret.dat");
-		string text = "A string of more than one 53-byte RSA block: Flugplätze, Jahreszeiten, MipMaps.";
+		string text = "A string of more than one 245-byte block of a 2048-bit RSA key: Flugplätze, Jahreszeiten, MipMaps, AESLite, AI-Traffic, Saisons.";
 		MCryptRSA rsa = new MCryptRSA();
 		rsa.m_rsaKeys.CreateNewRSAKeyPaar();
 
 		Assert.True(rsa.StringToEncryptFile(text, file));
 
-		Assert.Equal(3 * 64, new FileInfo(file).Length);
+		Assert.Equal(2 * 256, new FileInfo(file).Length);
 		Assert.Equal(text, rsa.EncryptFileToString(file));
+
+		Assert.True(rsa.StringToEncryptFile("short", file));
+		Assert.Equal("short", rsa.EncryptFileToString(file));
 	}
 
 	[Fact]
@@ -87,8 +90,8 @@ public class DalnoVioTests : IDisposable
 		MCryptRSA rsa = new MCryptRSA();
 		rsa.m_rsaKeys.CreateNewRSAKeyPaar();
 
-		Assert.False(rsa.StringToEncryptFile("short", Path.Combine(dir, "short.dat")));
-		Assert.False(File.Exists(Path.Combine(dir, "short.dat")));
+		Assert.False(rsa.StringToEncryptFile("", Path.Combine(dir, "empty.dat")));
+		Assert.False(File.Exists(Path.Combine(dir, "empty.dat")));
 		Assert.Equal("", rsa.EncryptFileToString(Path.Combine(dir, "missing.dat")));
 	}
 
