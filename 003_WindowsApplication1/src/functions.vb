@@ -147,9 +147,9 @@ Module functions
         End If
 
         ' This drives the same PictureBox1 and menu entry as the block above. It runs later, so
-        ' its result is the one that shows.
+        ' it keeps them enabled when either version is installed.
         GermanAirfields11 = INIRead(IniPath, "CONFIG", "GermanAirfields11")
-        If GermanAirfields11 = 1 Then
+        If GermanAirfields11 = 1 Or GermanAirfields09 = 1 Then
             main.PictureBox1.Image = System.Drawing.Image.FromFile(Path & "Images\GermanAirfields1.jpg")
             main.PictureBox1.Enabled = True
             main.Menu_Main_01_Sub_01_b.Enabled = True
@@ -311,7 +311,7 @@ Module functions
     ''' <summary>
     ''' Applies only the static-aircraft and AESLite choices, and only when the Temp value differs
     ''' from the value read at load. A rename is copy-then-delete between a .bgl name and a parked
-    ''' name (.cr or .off). Every rename is guarded by File.Exists, so a file already in the
+    ''' name (.cr or .off), and the delete runs only after a copy that succeeded. Every rename is guarded by File.Exists, so a file already in the
     ''' requested state is left alone and a second run changes nothing further.
     ''' </summary>
     Function ChangeSettings()
@@ -330,42 +330,50 @@ Module functions
                 ' A file under its .bgl name is active and under .cr it is parked, so
                 ' copy-then-delete acts as a rename.
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.cr") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.cr", LuxAirportsPath & "\Luxembourg Airports\Scenery\ELLX_01.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.cr")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.cr")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.bgl", LuxAirportsPath & "\Luxembourg Airports\Scenery\ELLX_01a.cr")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.bgl")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.cr") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.cr", LuxAirportsPath & "\Luxembourg Traffic\Scenery\ELLX_06.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.cr")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.cr")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.bgl", LuxAirportsPath & "\Luxembourg Traffic\Scenery\ELLX_06a.cr")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.bgl")
                 End If
             Else : If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.bgl", LuxAirportsPath & "\Luxembourg Airports\Scenery\ELLX_01.cr")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01.bgl")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.cr") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.cr", LuxAirportsPath & "\Luxembourg Airports\Scenery\ELLX_01a.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.cr")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\ELLX_01a.cr")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.bgl", LuxAirportsPath & "\Luxembourg Traffic\Scenery\ELLX_06.cr")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06.bgl")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.cr") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.cr", LuxAirportsPath & "\Luxembourg Traffic\Scenery\ELLX_06a.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.cr")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Traffic\Scenery\ELLX_06a.cr")
                 End If
 
             End If
@@ -383,34 +391,40 @@ Module functions
             If LuxAESTemp = 1 Then
 
                 If System.IO.File.Exists(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.off") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.off", LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.off")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.off")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.off") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.off", LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.off")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.off")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.off") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.off", LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.bgl")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.off")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.off")
                 End If
 
             Else
                 If System.IO.File.Exists(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.bgl", LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.off")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR1.bgl")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.bgl", LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.off")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-VOR2.bgl")
                 End If
 
                 If System.IO.File.Exists(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.bgl") Then
+                    Err.Clear()
                     FileCopy(LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.bgl", LuxAirportsPath & "\Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.off")
-                    System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.bgl")
+                    If Err.Number = 0 Then System.IO.File.Delete(LuxAirportsPath & "Luxembourg Airports\Scenery\AESlite-ELLX-FLIB.bgl")
                 End If
             End If
 
@@ -458,7 +472,7 @@ Module functions
             ' these later strings are what shows.
             main.lblLuxStatic.Text = "Deactivate static Aircraft"
             main.lblLuxAES.Text = "Deactivate AESLite"
-            main.lblMipMaps.Text = "Deactivate MipMaps"
+            main.lblMipMaps.Text = "Activate MipMaps"
             main.lblAirfieldsAI.Text = "Deactivate AI-Traffic"
 
         Else
@@ -647,13 +661,15 @@ Module functions
 
             ' Winter parks Lib_X_Personen under .cr, and every other season restores it as .bgl.
             ' There is no Exists check here. Repeating the same season still does no harm: the
-            ' copy fails on the absent source and is skipped, and File.Delete does not throw for a
-            ' file that is not there.
+            ' copy fails on the absent source, and the delete runs only after a copy that
+            ' succeeded.
             If SeasonTemp = 4 Then
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.bgl", VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.cr")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.bgl")
-            Else : FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.cr", VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.bgl")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.cr")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.bgl")
+            Else : Err.Clear()
+                FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.cr", VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.bgl")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Libraries\Scenery\Lib_X_Personen.cr")
             End If
 
             'end lib
@@ -732,20 +748,24 @@ Module functions
 
         If GermanAirfields11 = 1 Then
 
-            ' 0 parks the traffic files as .cr, and any other value restores them as .bgl. In the
-            ' same state twice, the copy fails and is skipped and the delete finds nothing.
+            ' 0 parks the traffic files as .cr, and any other value restores them as .bgl. A failed
+            ' copy skips its delete, so in the same state twice nothing changes.
             If AirfieldsAITemp = 0 Then
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.bgl", VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.cr")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.bgl")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.bgl")
 
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.bgl", VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.cr")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.bgl")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.bgl")
             Else
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.cr", VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.bgl")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.cr")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_Ryanair_Allgaeu_FSX.cr")
 
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.cr", VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.bgl")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.cr")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_FlyNiki_Allgaeu_FSX.cr")
             End If
 
         End If
@@ -755,11 +775,13 @@ Module functions
         If GermanAirfields09 = 1 Then
 
             If AirfieldsAITemp = 0 Then
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.bgl", VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.cr")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.bgl")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.bgl")
             Else
+                Err.Clear()
                 FileCopy(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.cr", VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.bgl")
-                System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.cr")
+                If Err.Number = 0 Then System.IO.File.Delete(VFRAirfieldsLibPath & "VFR-Airfields Traffic\Scenery\Traffic_LH_Hof_FSX.cr")
             End If
 
         End If

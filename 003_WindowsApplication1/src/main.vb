@@ -17,9 +17,8 @@ Public Class main
     End Sub
 
     Private Sub PicLuxstatic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicLuxstatic.Click
-        ' Compares with the saved value, not the pending one, so every click sets the pending
-        ' value to the opposite of the saved one. A second click does not switch it back.
-        If LuxStatic = 1 Then
+        ' Each click switches the pending value, so a second click takes the choice back.
+        If LuxStaticTemp = 1 Then
             LuxStaticTemp = 0
             PicLuxstatic.Image = Image.FromFile(Path & "Images\LuxStatic.jpg")
         Else
@@ -42,9 +41,8 @@ Public Class main
     End Sub
 
     Private Sub PicLuxAES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicLuxAES.Click
-        ' Like the static toggle, this sets the pending value from the saved one. Repeated clicks
-        ' leave it unchanged until a save.
-        If LuxAES = 1 Then
+        ' Like the static toggle, each click switches the pending value.
+        If LuxAESTemp = 1 Then
             LuxAESTemp = 0
             PicLuxAES.Image = Image.FromFile(Path & "Images\LuxAES.jpg")
         Else
@@ -60,6 +58,7 @@ Public Class main
         GroupBox_Saison.Visible = False
         GroupBox_Info.Visible = False
         GroupBox_LuxAirports.Location = New Point(12, 27)
+        Timer2.Enabled = False
     End Sub
 
     Private Sub Menu_Main_01_Sub_02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Main_01_Sub_02.Click
@@ -69,6 +68,7 @@ Public Class main
         GroupBox_Saison.Visible = True
         GroupBox_Info.Visible = False
         GroupBox_Saison.Location = New Point(12, 27)
+        Timer2.Enabled = False
     End Sub
 
     Private Sub Menu_Main_01_Sub_01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Main_01_Sub_01.Click
@@ -78,6 +78,7 @@ Public Class main
         GroupBox_Saison.Visible = False
         GroupBox_Info.Visible = False
         GroupBox_main.Location = New Point(12, 27)
+        Timer2.Enabled = False
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
@@ -194,7 +195,9 @@ Public Class main
         GroupBox_Saison.Visible = False
         GroupBox_Info.Visible = True
         GroupBox_Info.Location = New Point(12, 27)
-        ' Timer2 has an interval of 7000 ms, so the info panel stays up for seven seconds.
+        ' Timer2 has an interval of 7000 ms, so the info panel stays up for seven seconds. It is
+        ' stopped first so that each request starts the seven seconds anew.
+        Timer2.Enabled = False
         Timer2.Enabled = True
     End Sub
 
@@ -210,9 +213,8 @@ Public Class main
     End Sub
 
     Private Sub PicLuxMipMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicLuxMipMap.Click
-        ' Sets the pending value to the opposite of the saved MipMap setting, not the opposite of
-        ' the pending one.
-        If MipMap = 1 Then
+        ' Sets the pending value to the opposite of the pending one.
+        If MipMapTemp = 1 Then
             MipMapTemp = 0
             PicLuxMipMap.Image = Image.FromFile(Path & "Images\MipMap.jpg")
         Else
@@ -225,15 +227,17 @@ Public Class main
 
         GroupBox_main.Visible = False
         GroupBox_Airfields.Visible = True
+        GroupBox_LuxAirports.Visible = False
         GroupBox_Saison.Visible = False
         GroupBox_Info.Visible = False
         GroupBox_Airfields.Location = New Point(12, 27)
+        Timer2.Enabled = False
     End Sub
 
     Private Sub PicAirfieldsAI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicAirfieldsAI.Click
-        ' Sets the pending value to the opposite of the saved AI setting. The file copy happens
+        ' Sets the pending value to the opposite of the pending one. The file copy happens
         ' only on save.
-        If AirfieldsAI = 1 Then
+        If AirfieldsAITemp = 1 Then
             AirfieldsAITemp = 0
             PicAirfieldsAI.Image = Image.FromFile(Path & "Images\AirfieldsAI.jpg")
         Else

@@ -26,13 +26,13 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub AddOnNotMarkedOneIsDisabledAndGermanAirfields11DecidesItsPicture()
+    Public Sub AddOnNotMarkedOneIsDisabledAndEitherGermanAirfieldsVersionEnablesItsPicture()
         Dim form As main = StartMain(MakeScenery(), "Language=2", "LuxembourgAirports=0", "GermanAirfields09=1", "GermanAirfields11=0")
 
         Assert.False(form.PictureBox2.Enabled)
         Assert.False(form.Menu_Main_01_Sub_01_a.Enabled)
-        Assert.False(form.PictureBox1.Enabled)
-        Assert.False(form.Menu_Main_01_Sub_01_b.Enabled)
+        Assert.True(form.PictureBox1.Enabled)
+        Assert.True(form.Menu_Main_01_Sub_01_b.Enabled)
         Assert.Equal("Anwenden", form.cmdSave.Text)
     End Sub
 
@@ -61,6 +61,8 @@ Public Class MainFormTests
         Assert.Equal({form.GroupBox_Saison}, shown())
         form.Menu_Main_01_Sub_01_a.PerformClick()
         Assert.Equal({form.GroupBox_LuxAirports}, shown())
+        form.Menu_Main_01_Sub_01_b.PerformClick()
+        Assert.Equal({form.GroupBox_Airfields}, shown())
         form.Menu_Main_01_Sub_01.PerformClick()
         Assert.Equal({form.GroupBox_main}, shown())
         ClickOn(form.PictureBox1)
@@ -108,6 +110,13 @@ Public Class MainFormTests
         Assert.Equal(library & "season\spring\Gras_01.bmp", Content(scenery, library & "Texture\Gras_01.bmp"))
         Assert.NotNull(Content(scenery, library & "Scenery\Lib_X_Personen.bgl"))
         Assert.Null(Content(scenery, library & "Scenery\Lib_X_Personen.cr"))
+
+        ClickOn(form.PicSeason4)
+        Using InUse(scenery, library & "Scenery\Lib_X_Personen.cr")
+            form.cmdSave.PerformClick()
+        End Using
+
+        Assert.Equal(library & "Scenery\Lib_X_Personen.bgl", Content(scenery, library & "Scenery\Lib_X_Personen.bgl"))
     End Sub
 
     <Fact>
@@ -137,11 +146,14 @@ Public Class MainFormTests
         Assert.Null(Content(scenery, traffic & "ELLX_06a.bgl"))
 
         ClickOn(form.PicLuxstatic)
-        form.cmdSave.PerformClick()
+        Using InUse(scenery, traffic & "ELLX_06.cr")
+            form.cmdSave.PerformClick()
+        End Using
 
         Assert.Equal("0", INIRead(IniPath, "CONFIG", "LuxStatic"))
         Assert.NotNull(Content(scenery, airports & "ELLX_01.cr"))
         Assert.NotNull(Content(scenery, traffic & "ELLX_06a.bgl"))
+        Assert.Equal(traffic & "ELLX_06.cr", Content(scenery, traffic & "ELLX_06.bgl"))
     End Sub
 
     <Fact>
@@ -182,11 +194,14 @@ Public Class MainFormTests
         Assert.NotNull(Content(scenery, traffic & "Traffic_LH_Hof_FSX.bgl"))
 
         ClickOn(form.PicAirfieldsAI)
-        form.cmdSave.PerformClick()
+        Using InUse(scenery, traffic & "Traffic_FlyNiki_Allgaeu_FSX.bgl")
+            form.cmdSave.PerformClick()
+        End Using
 
         Assert.Equal("1", INIRead(IniPath, "CONFIG", "AirfieldsAI"))
         Assert.NotNull(Content(scenery, traffic & "Traffic_Ryanair_Allgaeu_FSX.bgl"))
         Assert.Null(Content(scenery, traffic & "Traffic_Ryanair_Allgaeu_FSX.cr"))
+        Assert.Equal(traffic & "Traffic_FlyNiki_Allgaeu_FSX.bgl", Content(scenery, traffic & "Traffic_FlyNiki_Allgaeu_FSX.cr"))
     End Sub
 
     <Fact>

@@ -31,6 +31,16 @@ Friend Module ProgramUnderTest
     End Function
 
     ''' <summary>
+    ''' Writes a file of the tree and holds it open without sharing, as a program that uses it
+    ''' would, until the result is disposed.
+    ''' </summary>
+    Function InUse(ByVal scenery As String, ByVal file As String) As FileStream
+        Dim fullPath As String = IO.Path.Combine(scenery, file.Replace("\", "/"))
+        IO.File.WriteAllText(fullPath, "in use")
+        Return New FileStream(fullPath, FileMode.Open, FileAccess.Read, FileShare.None)
+    End Function
+
+    ''' <summary>
     ''' Writes config.ini with the given [CONFIG] lines and every [PATH] entry at the scenery tree,
     ''' then shows a new main. Under the test host the exe's folder is not the process's, so the
     ''' images are read from beside the exe as in the program.
