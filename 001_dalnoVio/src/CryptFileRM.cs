@@ -15,14 +15,12 @@ namespace dalnoVio
 			string password=@"myPassWd";
 			UnicodeEncoding UE = new UnicodeEncoding();
 			byte[] key=  UE.GetBytes(password);
-			string cryptFile = outFile;
-			fsCrypt = new FileStream(cryptFile,FileMode.Create); 		
+			fsCrypt = new FileStream(outFile,FileMode.Create); 		
 
 			RijndaelManaged RMCrypto = new RijndaelManaged();
 
 			CryptoStream cs = new CryptoStream(fsCrypt, RMCrypto.CreateEncryptor(key, key), CryptoStreamMode.Write);
       
-			bool bExists	= System.IO.File.Exists(inFile);
 			FileStream fsIn = new FileStream(inFile,FileMode.Open);
 
 			int data;

@@ -45,7 +45,7 @@ namespace dalnoVio
 					bRetVal	= true;
 				}
 			}
-			catch(ArgumentNullException e1)
+			catch(ArgumentNullException)
 			{
 				bRetVal	= false;
 			}
@@ -72,7 +72,7 @@ namespace dalnoVio
 				// Decrypt Buffer
 				strReturn = DecryptBuffer(buffer);
 			}
-			catch(ArgumentNullException e1)
+			catch(ArgumentNullException)
 			{
 			}
 			return strReturn;
@@ -89,7 +89,7 @@ namespace dalnoVio
 				sw.Close();	
 				bRetVal	= true;
 			}
-			catch(ArgumentNullException e1)
+			catch(ArgumentNullException)
 			{
 				bRetVal	= false;
 			}
@@ -134,11 +134,11 @@ namespace dalnoVio
 		/// <summary>
 		/// Gibt die RSA Key-Länge zurück
 		/// </summary>
-		private int	getRSAKeyLen(RSACryptoServiceProvider  rsa, bool pub)
+		private int	getRSAKeyLen(RSACryptoServiceProvider  rsa, bool includePrivateParameters)
 		{
 			if(rsa != null)
 			{
-				RSAParameters rp	= rsa.ExportParameters(pub);
+				RSAParameters rp	= rsa.ExportParameters(includePrivateParameters);
 				if(rp.Modulus != null)
 				{
 					return rp.Modulus.Length;
@@ -262,12 +262,12 @@ namespace dalnoVio
 						srcOffset			+= chunkLen;
 						leftLen				-= chunkLen;
 
-						byte[] enc			= rsa.Decrypt(subrgb, false);					
+						byte[] dec			= rsa.Decrypt(subrgb, false);					
 						Debug.Assert(destOffset + keyLenInBytes <= output.Length);
 						if(destOffset + keyLenInBytes > output.Length)
 							return null;
 
-						Buffer.BlockCopy(enc,0,output,destOffset, enc.Length);
+						Buffer.BlockCopy(dec,0,output,destOffset, dec.Length);
 						destOffset			+= blockSize;
 					}
 					while(leftLen > 0);
@@ -328,7 +328,7 @@ namespace dalnoVio
 		/// </summary>
 		public void	CreateNewRSAKeyPaar()
 		{
-			using(RSACryptoServiceProvider rsa	= new RSACryptoServiceProvider(2048))
+			using(RSACryptoServiceProvider rsa	= new RSACryptoServiceProvider(m_keyLen))
 			{
 				string pubKey, privKey;
 				pubKey	= rsa.ToXmlString(false);
