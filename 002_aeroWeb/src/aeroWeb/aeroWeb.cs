@@ -98,36 +98,36 @@ namespace aeroWeb
 
         private string BuildDataString()
         {
-            string aData1 = "";
+            string tPostData = "";
 
             //Build POST DATA string
-            aData1 = "emailaddress=" + HttpUtility.UrlEncodeUnicode(aData.EmailAddress);
-            aData1 += "&serialnumber=" + HttpUtility.UrlEncodeUnicode(aData.SerialNumber);
-            aData1 += "&locprodkey=" + HttpUtility.UrlEncodeUnicode(aData.LocProdKey);
-            aData1 += "&activationkey=" + HttpUtility.UrlEncodeUnicode(aData.ActivationKey);
-            aData1 += "&productname=" + HttpUtility.UrlEncodeUnicode(aData.ProductName);
-            aData1 += "&articlenumber=" + HttpUtility.UrlEncodeUnicode(aData.ArticleNumber);
-            aData1 += "&bshop=" + HttpUtility.UrlEncodeUnicode(aData.BShop);
-            aData1 += "&release=" + HttpUtility.UrlEncodeUnicode(aData.Release);
-            aData1 += "&subcategory=" + HttpUtility.UrlEncodeUnicode(aData.SubCategory);
-            aData1 += "&userregdata=" + HttpUtility.UrlEncodeUnicode(aData.UserRegData);
+            tPostData = "emailaddress=" + HttpUtility.UrlEncodeUnicode(aData.EmailAddress);
+            tPostData += "&serialnumber=" + HttpUtility.UrlEncodeUnicode(aData.SerialNumber);
+            tPostData += "&locprodkey=" + HttpUtility.UrlEncodeUnicode(aData.LocProdKey);
+            tPostData += "&activationkey=" + HttpUtility.UrlEncodeUnicode(aData.ActivationKey);
+            tPostData += "&productname=" + HttpUtility.UrlEncodeUnicode(aData.ProductName);
+            tPostData += "&articlenumber=" + HttpUtility.UrlEncodeUnicode(aData.ArticleNumber);
+            tPostData += "&bshop=" + HttpUtility.UrlEncodeUnicode(aData.BShop);
+            tPostData += "&release=" + HttpUtility.UrlEncodeUnicode(aData.Release);
+            tPostData += "&subcategory=" + HttpUtility.UrlEncodeUnicode(aData.SubCategory);
+            tPostData += "&userregdata=" + HttpUtility.UrlEncodeUnicode(aData.UserRegData);
             
             if (aData.UserRegData == "")
             {
-                aData1 += "&gender="      + HttpUtility.UrlEncodeUnicode(aData.Gender);
-                aData1 += "&firstname="   + HttpUtility.UrlEncodeUnicode(aData.FirstName);
-                aData1 += "&lastname="    + HttpUtility.UrlEncodeUnicode(aData.LastName);
-                aData1 += "&street1="     + HttpUtility.UrlEncodeUnicode(aData.StreetAddress1);
-                aData1 += "&street2="     + HttpUtility.UrlEncodeUnicode(aData.StreetAddress2);
-                aData1 += "&zipcode="     + HttpUtility.UrlEncodeUnicode(aData.PostCode);
-                aData1 += "&city="        + HttpUtility.UrlEncodeUnicode(aData.City);
-                aData1 += "&state="       + HttpUtility.UrlEncodeUnicode(aData.StateProvince);
-                aData1 += "&country="     + HttpUtility.UrlEncodeUnicode(aData.Country);
-                aData1 += "&telnumber="   + HttpUtility.UrlEncodeUnicode(aData.TelephoneNumber);
-                aData1 += "&faxnumber="   + HttpUtility.UrlEncodeUnicode(aData.FaxNumber);
+                tPostData += "&gender="      + HttpUtility.UrlEncodeUnicode(aData.Gender);
+                tPostData += "&firstname="   + HttpUtility.UrlEncodeUnicode(aData.FirstName);
+                tPostData += "&lastname="    + HttpUtility.UrlEncodeUnicode(aData.LastName);
+                tPostData += "&street1="     + HttpUtility.UrlEncodeUnicode(aData.StreetAddress1);
+                tPostData += "&street2="     + HttpUtility.UrlEncodeUnicode(aData.StreetAddress2);
+                tPostData += "&zipcode="     + HttpUtility.UrlEncodeUnicode(aData.PostCode);
+                tPostData += "&city="        + HttpUtility.UrlEncodeUnicode(aData.City);
+                tPostData += "&state="       + HttpUtility.UrlEncodeUnicode(aData.StateProvince);
+                tPostData += "&country="     + HttpUtility.UrlEncodeUnicode(aData.Country);
+                tPostData += "&telnumber="   + HttpUtility.UrlEncodeUnicode(aData.TelephoneNumber);
+                tPostData += "&faxnumber="   + HttpUtility.UrlEncodeUnicode(aData.FaxNumber);
             }
 
-            return aData1;
+            return tPostData;
         }//end BuildDataString()
 
         #endregion //Private Methods
@@ -172,7 +172,7 @@ namespace aeroWeb
             bool tInpsect = false;
 
             testRemRet = "";
-            string tTempString = "";
+            string tActCount = "";
             string tLine = "";
 
             //skip nothing lines
@@ -211,13 +211,13 @@ namespace aeroWeb
                         tInpsect = true;
                         break;
                     }
-                    tTempString = tTempString + tLine;
+                    tActCount = tActCount + tLine;
                 }
             }
 
             //Check the nullstring
             //Good the processing result !            
-            testActCount = tTempString.Trim();
+            testActCount = tActCount.Trim();
 
         }//end DoReadRemovedReturnValue()
 
@@ -231,8 +231,8 @@ namespace aeroWeb
             testRet = "";
             testActCount = "";
 
-            string tTempString1 = "";
-            string tTempString2 = "";
+            string tRetCode = "";
+            string tActCount = "";
 
             string tLine;
             bool tInpsect = false;
@@ -275,16 +275,15 @@ namespace aeroWeb
                         tInpsect = true;
                         break;
                     }
-                    tTempString1 = tTempString1 + tLine;
+                    tRetCode = tRetCode + tLine;
                 }
             }
 
             //Check the nullstring            
-            tTempString1 = tTempString1.Trim();
+            tRetCode = tRetCode.Trim();
 
             //process error message
-            tTempString1 = tTempString1.Trim();
-            testRet = testRet + GetLongErrorMessageString(tTempString1);
+            testRet = testRet + GetLongErrorMessageString(tRetCode);
             tInpsect = false;
 
             //Skip once again
@@ -302,12 +301,12 @@ namespace aeroWeb
                         tInpsect = true;
                         break;
                     }
-                    tTempString2 = tTempString2 + tLine;
+                    tActCount = tActCount + tLine;
                 }
             }
 
             //Good the processing result !
-            testActCount = tTempString2.Trim();
+            testActCount = tActCount.Trim();
 
             return;
 
@@ -319,7 +318,6 @@ namespace aeroWeb
 
         public string GetLongErrorMessageString(string aCode)
         {
-            string tTempString;
             string tError = "";
             char tCode = codeInvalidIdentType;
             char[] tChars = aCode.ToCharArray();
@@ -332,8 +330,7 @@ namespace aeroWeb
             switch (tCode)
             {
                 case codeInvalidIdentType:
-                    tTempString = MultilanguageStr("BSL-R-W069");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W069") + System.Environment.NewLine;
                     break;
 
                 case codeInvalidProdId:
@@ -341,72 +338,60 @@ namespace aeroWeb
                     break;
 
                 case codeCountryNotSupported:
-                    tTempString = MultilanguageStr("BSL-R-W041");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W041") + System.Environment.NewLine;
                     break;
 
                 case codeEmailNotChanged:
-                    tTempString = MultilanguageStr("BSL-R-W018");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W018") + System.Environment.NewLine;
                     break;
 
                 case codeFaxInvalid:
-                    tTempString = MultilanguageStr("BSL-R-W037");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W037") + System.Environment.NewLine;
                     break;
 
                 case codeFaxNotSupported:
-                    tTempString = MultilanguageStr("BSL-R-W040");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W040") + System.Environment.NewLine;
                     break;
 
                 case codeFaxMandatory:
-                    tTempString = MultilanguageStr("BSL-R-W048");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W048") + System.Environment.NewLine;
                     break;
 
                 case codeTelInvalid:
-                    tTempString = MultilanguageStr("BSL-R-W035");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W035") + System.Environment.NewLine;
                     break;
 
                 case codeTelNotSupported:
-                    tTempString = MultilanguageStr("BSL-R-W029");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W029") + System.Environment.NewLine;
                     break;
 
                 case codeTelMandatory:
-                    tTempString = MultilanguageStr("BSL-R-W046");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W046") + System.Environment.NewLine;
                     break;
 
                 case codeStateInvalid:
-                    tTempString = MultilanguageStr("BSL-R-W034");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W034") + System.Environment.NewLine;
                     break;
 
                 case codeStateNotSupported:
-                    tTempString = MultilanguageStr("BSL-R-W039");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W039") + System.Environment.NewLine;
                     break;
 
                 case codeStateMandatory:
-                    tTempString = MultilanguageStr("BSL-R-W047");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-W047") + System.Environment.NewLine;
                     break;
 
                 default:
-                    tTempString = MultilanguageStr("BSL-R-S001");
-                    tError = tError + tTempString + System.Environment.NewLine;
+                    tError = tError + MultilanguageStr("BSL-R-S001") + System.Environment.NewLine;
                     break;
             }//end switch
 
             return tError;
         }//end GetLongErrorMessageString(string aCode)
 
-        private string MultilanguageStr(string tPhase)
+        private string MultilanguageStr(string aId)
         {
-            return aeroLang.MultiLanguageProvider.Instance.GetValue("BSP-C135", tPhase);
+            return aeroLang.MultiLanguageProvider.Instance.GetValue("BSP-C135", aId);
         }//end MultilanguageStr()
         #endregion
         
@@ -417,7 +402,7 @@ namespace aeroWeb
         {
             aData.BShop = "";
             DoResetCall();
-            if (TestResRet != ("" + 1))
+            if (TestResRet != "1")
             {
                 aData.BShop = "";
                 DoResetCall();
@@ -485,7 +470,7 @@ namespace aeroWeb
         {
             aData.BShop = "";
             DoRemoveCall();
-            if (TestRemRet != ("" + 1))
+            if (TestRemRet != "1")
             {
                 aData.BShop = "";
                 DoRemoveCall();
